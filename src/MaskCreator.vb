@@ -38,6 +38,7 @@ Public Class MaskCreator
     Dim masked_total As Long = 0
     Dim un_masked_total As Long = 0
     Dim magnification As Double = 0
+    Dim strDate As String
     Delegate Sub myDelegate() 'delegate sub for the autoupdate process
 
 
@@ -421,7 +422,7 @@ Public Class MaskCreator
         ' hh is the 12-hour clock with no AM/PM. Saves twelve hours apart on the same day share a
         ' prefix, and the Kill calls below delete the earlier files. The trailing space separates
         ' the prefix from each file name.
-        Dim strDate = formatdate.ToString("ddMMMyyyy-hh.mm.ss ")
+        strDate = formatdate.ToString("ddMMMyyyy-hh.mm.ss ")
 
         Receive.Text = Receive.Text + Chr(13) + Chr(10) + "File prefix: " + strDate
 
@@ -577,8 +578,9 @@ Public Class MaskCreator
         If My.Computer.FileSystem.FileExists(Application.StartupPath & "\ELROTIX MaskCreator Output Files\" + strDate + "Mask Profile.png") Then
             Kill(Application.StartupPath & "\ELROTIX MaskCreator Output Files\" + strDate + "Mask Profile.png")
         End If
-        ' With no format given, the in-memory Bitmap is written with the PNG encoder.
-        Form2.PictureBox.Image.Save(Application.StartupPath & "\ELROTIX MaskCreator Output Files\" + strDate + "Mask Profile.png")
+        ' With no format given, the in-memory Bitmap is written with the PNG encoder. The encoder opens
+        ' the path itself, past Mono's path mapping, so the backslashes become the platform's separator.
+        Form2.PictureBox.Image.Save((Application.StartupPath & "\ELROTIX MaskCreator Output Files\" + strDate + "Mask Profile.png").Replace("\", Path.DirectorySeparatorChar))
 
         MsgBox("Files Saved at Output Files folder.", 0, "MaskCreator Software | Save Files")
 
@@ -646,7 +648,7 @@ Public Class MaskCreator
         Dim msgtemp As Integer
 
         If saved_flag = True Then
-            strpath = Application.StartupPath & "\ELROTIX MaskCreator Output Files\MaskProfile.png"
+            strpath = Application.StartupPath & "\ELROTIX MaskCreator Output Files\" + strDate + "Mask Profile.png"
             Clipboard.SetText(strpath)
             msgtemp = MsgBox("A web browser will open and direct you to PIXLR EDITOR." + Chr(13) + Chr(10) + "You can paste the Mask PNG file's location to open it.", 1, "MaskCreator Software | PIXLR EDITOR")
         Else

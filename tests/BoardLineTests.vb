@@ -1,5 +1,3 @@
-Imports System.Reflection
-
 ''' <summary>The jobs that talk to the sensor board, through the stand-in board on a socat line.</summary>
 Public Class BoardLineTests
     Inherits FormTests
@@ -80,7 +78,7 @@ Public Class BoardLineTests
         Assert.Equal("Measuring Completed!", form.TextBox.Text)
         Assert.True(form.Calibrate.Enabled)
         Assert.Equal({"1", "1"}, {form.StartFromX.Text, form.StartFromY.Text})
-        Dim data = CType(GetType(MaskCreator).GetField("data", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(form), Integer(,))
+        Dim data = Field(Of Integer(,))("data")
         For grid = 0 To 5
             Assert.Equal(0, data(249, grid))
             For colour = 250 To 254

@@ -21,25 +21,36 @@ Public MustInherit Class FormTests
         End Get
     End Property
 
-    ''' <summary>Runs action, answers the message box it opens with answer, and returns the box's text.</summary>
-    Protected Shared Function AnswerMessageBox(answer As DialogResult, action As Action) As String
-        Dim text As String = Nothing
+    ''' <summary>Runs action and, from a timer, hands the modal dialog it opens to answer.</summary>
+    Protected Shared Sub AnswerDialog(ByVal action As Action, ByVal answer As Action(Of Form))
         Using timer As New Timer With {.Interval = 50}
             AddHandler timer.Tick,
                 Sub()
-                    For Each box As Form In Application.OpenForms
-                        If box.GetType().Name = "MessageBoxForm" Then
-                            timer.Stop()
-                            text = box.GetType().GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(box)
-                            box.DialogResult = answer
-                            Exit For
-                        End If
-                    Next
+                    Dim dialog = Application.OpenForms.Cast(Of Form)().FirstOrDefault(Function(open) open.Modal)
+                    If dialog IsNot Nothing Then
+                        timer.Stop()
+                        answer(dialog)
+                    End If
                 End Sub
             timer.Start()
             action()
         End Using
+    End Sub
+
+    ''' <summary>Runs action, answers the message box it opens with result, and returns the box's text.</summary>
+    Protected Shared Function AnswerMessageBox(ByVal result As DialogResult, ByVal action As Action) As String
+        Dim text As String = Nothing
+        AnswerDialog(action,
+            Sub(box)
+                text = box.GetType().GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(box)
+                box.DialogResult = result
+            End Sub)
         Return text
+    End Function
+
+    ''' <summary>Reads a private field of the form, such as the readings the sweep stored.</summary>
+    Protected Function Field(Of T)(ByVal name As String) As T
+        Return GetType(MaskCreator).GetField(name, BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(form)
     End Function
 
     Public Overridable Sub Dispose() Implements IDisposable.Dispose

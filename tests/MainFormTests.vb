@@ -66,4 +66,26 @@ Public Class MainFormTests
 
         Assert.Equal("ELROTIX MaskCreator" & vbCrLf & "Build Version: 1.4.1" & vbCrLf & "Release Data: 1-7-2018", text)
     End Sub
+
+    <Fact>
+    Public Sub ReportAProblemComposesTheSupportMail()
+        Dim shown = Console.Out
+        Dim mail As New IO.StringWriter()
+        Console.SetOut(mail)
+        Try
+            form.ReportAProblemToolStripMenuItem.PerformClick()
+        Finally
+            Console.SetOut(shown)
+        End Try
+
+        Assert.StartsWith("To: support@vendor.example" & vbLf & "Subject: ELROTIX MaskCreator Problem Report" & vbLf & "Problem details:", mail.ToString())
+        Assert.Contains("Instruction:" & vbCrLf & "Please describe your application", mail.ToString())
+    End Sub
+
+    <Fact>
+    Public Sub CancelOnTheTutorialQuestionOpensNothing()
+        Dim text = AnswerMessageBox(DialogResult.Cancel, AddressOf form.SoftwareToturialToolStripMenuItem.PerformClick)
+
+        Assert.Equal("A web browser will open and direct you to the Toturial website.", text)
+    End Sub
 End Class

@@ -10,13 +10,13 @@ Public Class BoardLine
 
     Public Sub New()
         Dim start As New ProcessStartInfo("bash", """" & IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "../../../../stubs/serial-line.sh") & """") With {
-            .UseShellExecute = False, .RedirectStandardInput = True}
+            .UseShellExecute = False, .RedirectStandardInput = True, .RedirectStandardOutput = True}
         start.EnvironmentVariables("PORT") = Port
         start.EnvironmentVariables("BOARD_ARGS") = "MC-TEST 250 3 2"
         line = Process.Start(start)
-        Do Until IO.File.Exists(Port) OrElse line.HasExited
-            Threading.Thread.Sleep(50)
-        Loop
+        ' The board says it is ready once it holds its end of the line; what the line carries before
+        ' that is lost.
+        line.StandardOutput.ReadLine()
     End Sub
 
     Public Sub PressButton()

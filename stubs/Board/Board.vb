@@ -22,6 +22,7 @@ Module Board
         If args.Length > 1 Then serial_number = args(1)
         If args.Length > 2 Then start_color = args(2)
         If args.Length > 4 Then grid_x = args(3) : grid_y = args(4)
+        Console.WriteLine("Board " + serial_number + " ready on " + args(0) + ": each line typed here presses its button.")
 
         Dim commands As New Threading.Thread(AddressOf ServeCommands)
         commands.IsBackground = True

@@ -39,8 +39,9 @@ Public Class MaskFilesTests
         LoadFile(SensorData(2, 2, 253, Sample))
         form.Calibrate.PerformClick()
         Assert.Equal("Files Saved at Output Files folder.", AnswerMessageBox(DialogResult.OK, AddressOf form.SaveFilesToolStripMenuItem.PerformClick))
-        saved.AddRange(Directory.GetFiles(OutputFolder))
-        Return form.Receive.Text.Substring(form.Receive.Text.LastIndexOf("File prefix: ") + 13)
+        Dim prefix = form.Receive.Text.Substring(form.Receive.Text.LastIndexOf("File prefix: ") + 13)
+        saved.AddRange(Directory.GetFiles(OutputFolder, prefix & "*"))
+        Return prefix
     End Function
 
     <Fact>

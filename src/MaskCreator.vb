@@ -138,8 +138,10 @@ Public Class MaskCreator
             Receive.Text = Receive.Text + TempData + "."
             ' The flat index is row-major from 1-based grid coordinates: grid (3, 2) on a 12-wide
             ' grid lands at 2 + 12 * 1 = 14. Each reading is stored as 1023 minus the value
-            ' received, so a line of "1000" is kept as 23.
-            data(current_color, current_grid_x - 1 + GridX_value * (current_grid_y - 1)) = 1023 - CDbl(TempData)
+            ' received, so a line of "1000" is kept as 23. A reading answers the "S" sent while the
+            ' colour below current_color was shown; the one that comes with "Data", before any
+            ' patch is shown, is stored under start_color and overwritten by that colour's reading.
+            data(Math.Max(current_color - 1, start_color), current_grid_x - 1 + GridX_value * (current_grid_y - 1)) = 1023 - CDbl(TempData)
             drawing_box()
         Else
             If Mid(TempData, 1, 4) = "Data" Then
@@ -219,13 +221,14 @@ Public Class MaskCreator
         current_location = New Point(grid_size_x * (current_grid_x - 1), grid_size_y * (current_grid_y - 1))
         Form2.PictureBox.Location = current_location
         Form2.PictureBox.Visible = True
-        Form2.PictureBox.BackColor = Color.FromArgb(current_color, current_color, current_color)
+        ' After the reading of 255, current_color is 256 and 255 stays shown until "E".
+        Form2.PictureBox.BackColor = Color.FromArgb(Math.Min(current_color, 255), Math.Min(current_color, 255), Math.Min(current_color, 255))
         Timer2.Interval = sleep_time
         Timer2.Start()
     End Sub
 
     Private Sub Timer2_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Timer2.Tick
-        If current_color = 255 Then
+        If current_color = 256 Then
             SerialPort1.Write("E") 'sending data request.
             ' Math.Min keeps the value within Maximum, since a rounded step can overshoot: 6 grids
             ' give 17 * 6 = 102.
@@ -261,7 +264,8 @@ Public Class MaskCreator
         StartFromY.Text = current_grid_y
 
         ' The increment comes after "S" is sent, so the reply handled in updateTemp is stored
-        ' under the advanced colour, and drawing_box then shows that same colour.
+        ' under the colour one below, the colour shown when "S" went out, and drawing_box then
+        ' shows the advanced colour.
         current_color = current_color + 1
         ' The timer fires once per patch. drawing_box restarts it after each stored reading, so
         ' the sweep advances only as fast as the device answers.
@@ -331,10 +335,9 @@ Public Class MaskCreator
                 End If
             Next
         Next
-        ' The sum is divided by the grid count minus one, so 84 grids give sum / 83. A 1 x 1 grid
-        ' makes the divisor zero.
-        ave_data = Int(ave_data / (GridX_value * GridY_value - 1))
-        un_masked_total = 255 * (GridX_value * GridY_value - 1)
+        ' The sum is divided by the grid count, so 84 grids give sum / 84.
+        ave_data = Int(ave_data / (GridX_value * GridY_value))
+        un_masked_total = 255 * (GridX_value * GridY_value)
 
         'Provide magnification factor for the UV mask profile to ensure each point receives equal amount of UV light.
         magnification = 1.7 * un_masked_total / masked_total
@@ -419,10 +422,9 @@ Public Class MaskCreator
         Dim formatdate As Date
 
         formatdate = Date.Now()
-        ' hh is the 12-hour clock with no AM/PM. Saves twelve hours apart on the same day share a
-        ' prefix, and the Kill calls below delete the earlier files. The trailing space separates
-        ' the prefix from each file name.
-        strDate = formatdate.ToString("ddMMMyyyy-hh.mm.ss ")
+        ' HH is the 24-hour clock, so saves twelve hours apart on the same day get their own
+        ' prefix. The trailing space separates the prefix from each file name.
+        strDate = formatdate.ToString("ddMMMyyyy-HH.mm.ss ")
 
         Receive.Text = Receive.Text + Chr(13) + Chr(10) + "File prefix: " + strDate
 
@@ -497,8 +499,8 @@ Public Class MaskCreator
         box_height = Math.Round(ScreenResY_value / (GridY_value * 4 - 3))
 
         'Clear the entire bitmap
-        Using g As Graphics = Graphics.FromImage(bitmap)
-            g.FillRectangle(New SolidBrush(Color.White), 0, 0, ScreenResX_value, ScreenResY_value)
+        Using g As Graphics = Graphics.FromImage(bitmap), brush As New SolidBrush(Color.White)
+            g.FillRectangle(brush, 0, 0, ScreenResX_value, ScreenResY_value)
         End Using
 
         ' In these loops y walks columns and x walks rows, matching cali_data(column, row).
@@ -527,7 +529,7 @@ Public Class MaskCreator
             For y = 0 To GridX_value - 1
                 ' Centre cells average neighbours filled by the two passes above, so those passes
                 ' must run first.
-                cali_data_temp(y * 2 + 1, x * 2 + 1) = Int((cali_data_temp(y * 2 + 1, x * 2) + cali_data_temp(y * 2, x * 2 + 1) + cali_data_temp(y * 2 + 1, x * 2 + 2) + cali_data_temp(y * 2 + 2, x * 2)) / 4)
+                cali_data_temp(y * 2 + 1, x * 2 + 1) = Int((cali_data_temp(y * 2 + 1, x * 2) + cali_data_temp(y * 2, x * 2 + 1) + cali_data_temp(y * 2 + 1, x * 2 + 2) + cali_data_temp(y * 2 + 2, x * 2 + 1)) / 4)
             Next
         Next
 
@@ -554,7 +556,7 @@ Public Class MaskCreator
 
         For x = 0 To 2 * GridY_value - 2
             For y = 0 To 2 * GridX_value - 2
-                cali_data_temp_final(y * 2 + 1, x * 2 + 1) = Int((cali_data_temp_final(y * 2 + 1, x * 2) + cali_data_temp_final(y * 2, x * 2 + 1) + cali_data_temp_final(y * 2 + 1, x * 2 + 2) + cali_data_temp_final(y * 2 + 2, x * 2)) / 4)
+                cali_data_temp_final(y * 2 + 1, x * 2 + 1) = Int((cali_data_temp_final(y * 2 + 1, x * 2) + cali_data_temp_final(y * 2, x * 2 + 1) + cali_data_temp_final(y * 2 + 1, x * 2 + 2) + cali_data_temp_final(y * 2 + 2, x * 2 + 1)) / 4)
             Next
         Next
 
@@ -564,14 +566,15 @@ Public Class MaskCreator
                 color_temp = cali_data_temp_final(y, x)
 
                 'Draw the box for this point
-                Using g As Graphics = Graphics.FromImage(bitmap)
-                    ' color_temp must be 0..255, or Color.FromArgb throws.
-                    g.FillRectangle(New SolidBrush(Color.FromArgb(color_temp, color_temp, color_temp)), y * box_width, x * box_height, box_width, box_height)
+                ' color_temp must be 0..255, or Color.FromArgb throws.
+                Using g As Graphics = Graphics.FromImage(bitmap), brush As New SolidBrush(Color.FromArgb(color_temp, color_temp, color_temp))
+                    g.FillRectangle(brush, y * box_width, x * box_height, box_width, box_height)
                 End Using
             Next
         Next
 
-        'Show the new bitmap on Form2
+        'Show the new bitmap on Form2, in place of the last save's
+        If Form2.PictureBox.Image IsNot Nothing Then Form2.PictureBox.Image.Dispose()
         Form2.PictureBox.Image = bitmap
 
         'Output this screen to a PNG file
@@ -591,7 +594,7 @@ Public Class MaskCreator
         Dim line_temp As String
         Dim x As Integer
         Dim y As Integer
-        OpenFileDialog1.ShowDialog()
+        If OpenFileDialog1.ShowDialog() <> DialogResult.OK Then Exit Sub
         ' VB's = treats Nothing and an empty string as equal, so a dialog closed without a file
         ' name exits here.
         If OpenFileDialog1.FileName = Nothing Then

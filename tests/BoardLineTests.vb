@@ -87,6 +87,8 @@ Public Class BoardLineTests
                 ' The four corner grids see the same light, and so do the two middle ones.
                 Assert.Equal(data(colour, If(grid Mod 3 = 1, 1, 0)), data(colour, grid))
             Next
+            ' The light kept under each colour is the light of that colour, 255 included.
+            Assert.Equal(250 / 255, (1023 - data(250, grid)) / (1023 - data(255, grid)), 2)
         Next
         Assert.True(data(255, 1) < data(255, 0))
     End Sub

@@ -34,9 +34,9 @@ Public Class MaskFilesTests
             End Sub)
     End Sub
 
-    ''' <summary>Loads the sample, creates its mask profile and saves the files; returns their prefix.</summary>
-    Private Function SaveSample() As String
-        LoadFile(SensorData(2, 2, 253, Sample))
+    ''' <summary>Loads file, creates its mask profile and saves the files; returns their prefix.</summary>
+    Private Function SaveMask(ByVal file As String) As String
+        LoadFile(file)
         form.Calibrate.PerformClick()
         Assert.Equal("Files Saved at Output Files folder.", AnswerMessageBox(DialogResult.OK, AddressOf form.SaveFilesToolStripMenuItem.PerformClick))
         Dim prefix = form.Receive.Text.Substring(form.Receive.Text.LastIndexOf("File prefix: ") + 13)
@@ -53,6 +53,12 @@ Public Class MaskFilesTests
         Dim data = Field(Of Integer(,))("data")
         Assert.Equal(Sample, From grid In Enumerable.Range(0, 4) From colour In {253, 254, 255} Select data(colour, grid))
         Assert.True(form.SaveFilesToolStripMenuItem.Enabled And form.Calibrate.Enabled)
+
+        ' Cancelling the next Load Files opens nothing, not even the file loaded last.
+        form.GridX.Text = "5"
+        File.Delete(form.OpenFileDialog1.FileName)
+        AnswerDialog(AddressOf form.LoadFilesToolStripMenuItem.PerformClick, Sub(dialog) CType(dialog.CancelButton, Button).PerformClick())
+        Assert.Equal("5", form.GridX.Text)
     End Sub
 
     <Fact>
@@ -63,9 +69,9 @@ Public Class MaskFilesTests
 
         Dim levels = Field(Of Integer(,))("cali_data")
         Assert.Equal({253, 255, 253, 255}, {levels(0, 0), levels(1, 0), levels(0, 1), levels(1, 1)})
-        ' The average divides 1016 by 3 grids; the magnification is 1.7 * 255 * 3 / 1016 = 1.2800.
+        ' The average divides 1016 by 4 grids; the magnification is 1.7 * 255 * 4 / 1016 = 1.7067.
         Assert.EndsWith(vbCrLf & "Calibration Info:" & vbCrLf & "Max brightness = 255" & vbCrLf & "Min brightness = 253" & vbCrLf &
-                        "Ave brightness = 338" & vbCrLf & "Curing time magnification = 1.28" & vbCrLf, form.Receive.Text)
+                        "Ave brightness = 254" & vbCrLf & "Curing time magnification = 1.70" & vbCrLf, form.Receive.Text)
         Assert.True(form.SaveFilesToolStripMenuItem.Enabled)
     End Sub
 
@@ -90,13 +96,13 @@ Public Class MaskFilesTests
 
     <Fact>
     Public Sub SaveFilesWritesDataInfoAndMaskIntoTheOutputFolder()
-        Dim prefix = SaveSample()
+        Dim prefix = SaveMask(SensorData(2, 2, 253, Sample))
 
         Dim data = File.ReadAllLines(Path.Combine(OutputFolder, prefix & "SensorData.dat"))
         Dim expected = File.ReadAllLines(SensorData(2, 2, 253, Sample))
         expected(1) = prefix
         Assert.Equal(expected, data)
-        Assert.Equal({"ELROTIX MaskCreator Calibration Info", "", "Max brightness = 255", "Min brightness = 253", "Ave brightness = 338", "Curing time magnification = 1.28"},
+        Assert.Equal({"ELROTIX MaskCreator Calibration Info", "", "Max brightness = 255", "Min brightness = 253", "Ave brightness = 254", "Curing time magnification = 1.70"},
                      File.ReadAllLines(Path.Combine(OutputFolder, prefix & "Calibration Info.txt")))
         Using mask As New Bitmap(Path.Combine(OutputFolder, prefix & "Mask Profile.png"))
             ' 4 * 2 - 3 = 5 cells a side, of 512 x 288 px: measured grids at cells 0 and 4, a
@@ -111,8 +117,26 @@ Public Class MaskFilesTests
     End Sub
 
     <Fact>
+    Public Sub SaveFilesAveragesEachFilledInCellFromItsFourNeighbours()
+        ' From brightness 225, grid (1, 0) is nearest the brightest at 255 and the other three at 225.
+        Dim readings = Enumerable.Repeat(0, 4 * 31).ToArray()
+        For Each reading In {0, 31 + 30, 2 * 31, 3 * 31}
+            readings(reading) = 500
+        Next
+
+        Dim prefix = SaveMask(SensorData(2, 2, 225, readings))
+
+        Using mask As New Bitmap(Path.Combine(OutputFolder, prefix & "Mask Profile.png"))
+            ' The middle cell averages 240, 225, 225 and 240 from the first doubling; the cell at
+            ' (3, 1) averages 247, 236, 236 and 247 from the second.
+            Assert.Equal(232, mask.GetPixel(2 * 512 + 10, 2 * 288 + 10).R)
+            Assert.Equal(241, mask.GetPixel(3 * 512 + 10, 288 + 10).R)
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub OpenImageEditorPutsTheSavedMaskOnTheClipboard()
-        Dim prefix = SaveSample()
+        Dim prefix = SaveMask(SensorData(2, 2, 253, Sample))
 
         Dim text = AnswerMessageBox(DialogResult.Cancel, AddressOf form.OpenPIXLREDITORToolStripMenuItem.PerformClick)
 

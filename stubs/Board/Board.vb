@@ -60,10 +60,11 @@ Module Board
         Loop
     End Sub
 
-    ' The light seen, 0 to 1023, rises with the grey on screen and falls off from the middle of the
-    ' panel toward its edges.
+    ' The light seen, 0 to 1023: none with the "Data" line, before any patch is shown; then it rises
+    ' with the grey on screen when "S" came, one step per "S" from the start brightness, and falls
+    ' off from the middle of the panel toward its edges.
     Sub SendReading()
-        Dim grey = Math.Min(255, start_color + readings)
+        Dim grey = If(readings = 0, 0, Math.Min(255, start_color + readings - 1))
         Dim dx = ((grid Mod grid_x) - (grid_x - 1) / 2) / grid_x
         Dim dy = ((grid \ grid_x) Mod grid_y - (grid_y - 1) / 2) / grid_y
         Send(CStr(Math.Round(1023 * grey / 255 * (1 - (dx * dx + dy * dy) / 2))))

@@ -211,6 +211,7 @@ Public Class MaskCreator
         Dim grid_size_x As Integer
         Dim grid_size_y As Integer
         Dim current_location As Point
+        Dim grey As Integer
         ' Cell sizes are rounded to whole pixels. 2560 / 12 = 213.3 gives 213, so 12 cells cover
         ' 2556. 1440 / 7 = 205.7 gives 206, so 7 cells reach 1442.
         grid_size_x = ScreenResX_value / GridX_value
@@ -222,7 +223,8 @@ Public Class MaskCreator
         Form2.PictureBox.Location = current_location
         Form2.PictureBox.Visible = True
         ' After the reading of 255, current_color is 256 and 255 stays shown until "E".
-        Form2.PictureBox.BackColor = Color.FromArgb(Math.Min(current_color, 255), Math.Min(current_color, 255), Math.Min(current_color, 255))
+        grey = Math.Min(current_color, 255)
+        Form2.PictureBox.BackColor = Color.FromArgb(grey, grey, grey)
         Timer2.Interval = sleep_time
         Timer2.Start()
     End Sub

@@ -43,7 +43,7 @@ Public Class MaskCreator
 
 
 
-    Private Sub frmSerialPortExample_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub MaskCreator_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Dim i As Integer
 
         'Cycle through all PORT names returned by the Framework and add them to
@@ -188,7 +188,7 @@ Public Class MaskCreator
         End If
     End Sub
 
-    Private Sub Start_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SetGrid.Click
+    Private Sub SetGrid_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SetGrid.Click
 
         ' Non-numeric text in any of these boxes throws on conversion.
         ScreenResX_value = CDbl(ScreenResX.Text)

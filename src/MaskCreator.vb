@@ -33,7 +33,7 @@ Public Class MaskCreator
     Dim Progress_step As Integer
     Dim saved_flag As Boolean = False
     Dim max_brightness As Byte = 0
-    Dim mix_brightness As Byte = 255
+    Dim min_brightness As Byte = 255
     Dim ave_data As Long = 0
     Dim masked_total As Long = 0
     Dim un_masked_total As Long = 0
@@ -278,15 +278,15 @@ Public Class MaskCreator
         ' This holds one colour per grid, so GridX * GridY must stay at or below 1001.
         Dim cali_data_temp(1000) As Integer
         Dim ave(100) As Integer
-        Dim counter As Integer
+        Dim brightest_reading As Integer
         Dim current_x As Integer
         Dim current_y As Integer
-        Dim index_i As Integer
+        Dim nearest_color As Integer
         Dim min_bright_temp As Integer = 255
 
-        counter = 0
+        brightest_reading = 0
         max_brightness = 0
-        mix_brightness = 255
+        min_brightness = 255
         ave_data = 0
         masked_total = 0
         un_masked_total = 0
@@ -294,10 +294,10 @@ Public Class MaskCreator
 
         'Span through the data to find and record the brightest reading at full color.
         For current_x = 0 To GridX_value * GridY_value - 1
-            ' counter ends as the highest colour-255 reading over all grids. Every grid is matched
-            ' against it.
-            If data(255, current_x) > counter Then
-                counter = data(255, current_x)
+            ' brightest_reading ends as the highest colour-255 reading over all grids. Every grid is
+            ' matched against it.
+            If data(255, current_x) > brightest_reading Then
+                brightest_reading = data(255, current_x)
             End If
         Next
 
@@ -305,14 +305,14 @@ Public Class MaskCreator
         For current_x = 0 To GridX_value * GridY_value - 1
             For current_y = start_color To 255
                 ' Because the test is <=, a tie goes to the higher colour. If no colour comes
-                ' within 255 of the target, index_i keeps the previous grid's result, or 0 for the
-                ' first grid.
-                If Math.Abs(data(current_y, current_x) - counter) <= min_bright_temp Then
-                    min_bright_temp = Math.Abs(data(current_y, current_x) - counter)
-                    index_i = current_y
+                ' within 255 of the target, nearest_color keeps the previous grid's result, or 0
+                ' for the first grid.
+                If Math.Abs(data(current_y, current_x) - brightest_reading) <= min_bright_temp Then
+                    min_bright_temp = Math.Abs(data(current_y, current_x) - brightest_reading)
+                    nearest_color = current_y
                 End If
                 ' This is written on every pass. Only the value after colour 255 counts.
-                cali_data_temp(current_x) = index_i
+                cali_data_temp(current_x) = nearest_color
             Next
             min_bright_temp = 255
         Next
@@ -332,8 +332,8 @@ Public Class MaskCreator
                 If cali_data(current_x, current_y) >= max_brightness Then
                     max_brightness = cali_data(current_x, current_y)
                 End If
-                If cali_data(current_x, current_y) <= mix_brightness Then
-                    mix_brightness = cali_data(current_x, current_y)
+                If cali_data(current_x, current_y) <= min_brightness Then
+                    min_brightness = cali_data(current_x, current_y)
                 End If
             Next
         Next
@@ -347,7 +347,7 @@ Public Class MaskCreator
         Receive.Text = Receive.Text + Chr(13) + Chr(10)
         Receive.Text = Receive.Text + "Calibration Info:" + Chr(13) + Chr(10)
         Receive.Text = Receive.Text + "Max brightness = " + CStr(max_brightness) + Chr(13) + Chr(10)
-        Receive.Text = Receive.Text + "Min brightness = " + CStr(mix_brightness) + Chr(13) + Chr(10)
+        Receive.Text = Receive.Text + "Min brightness = " + CStr(min_brightness) + Chr(13) + Chr(10)
         Receive.Text = Receive.Text + "Ave brightness = " + CStr(ave_data) + Chr(13) + Chr(10)
         ' Mid keeps the first four characters, so 2.1417 shows as "2.14", truncated rather than
         ' rounded.
@@ -473,7 +473,7 @@ Public Class MaskCreator
         FileOpen(2, Application.StartupPath & "\ELROTIX MaskCreator Output Files\" + strDate + "Calibration Info.txt", OpenMode.Output)
         Print(2, "ELROTIX MaskCreator Calibration Info" + Chr(13) + Chr(10) + Chr(13) + Chr(10))
         Print(2, "Max brightness = " + CStr(max_brightness) + Chr(13) + Chr(10))
-        Print(2, "Min brightness = " + CStr(mix_brightness) + Chr(13) + Chr(10))
+        Print(2, "Min brightness = " + CStr(min_brightness) + Chr(13) + Chr(10))
         Print(2, "Ave brightness = " + CStr(ave_data) + Chr(13) + Chr(10))
         Print(2, "Curing time magnification = " + Mid(CStr(magnification), 1, 4))
 

@@ -110,7 +110,7 @@ Public Class MaskCreator
 
             'Update our labels etc to provide us feedback if
             'operation was successful.
-            Com_status.Text = "Connected." + Chr(13) + Chr(10)
+            Com_status.Text = "Connected." + vbCrLf
 
             ' These items write to the port, so they are enabled only once Open has succeeded.
             ShowSerialNumberToolStripMenuItem.Enabled = True
@@ -120,7 +120,7 @@ Public Class MaskCreator
 
             'Could NOT open the SerialPort so warn the user...
 
-            MsgBox("Cannot connect to ELROTIX MaskCreator.", 16, "MaskCreator Software")
+            MsgBox("Cannot connect to ELROTIX MaskCreator.", MsgBoxStyle.Critical, "MaskCreator Software")
 
         End Try
     End Sub
@@ -145,10 +145,10 @@ Public Class MaskCreator
             drawing_box()
         Else
             If Mid(TempData, 1, 4) = "Data" Then
-                Receive.Text = Receive.Text + TempData + CStr(current_grid_x) + "/" + CStr(current_grid_y) + Chr(13) + Chr(10)
+                Receive.Text = Receive.Text + TempData + CStr(current_grid_x) + "/" + CStr(current_grid_y) + vbCrLf
                 Reading_flag = True
             Else
-                Receive.Text = Receive.Text + TempData + Chr(13) + Chr(10) 'if not troubleshooting remove this line
+                Receive.Text = Receive.Text + TempData + vbCrLf 'if not troubleshooting remove this line
             End If
         End If
     End Sub
@@ -184,7 +184,7 @@ Public Class MaskCreator
             Form2.Show()
 
         Else
-            MsgBox("No external display detected.", 16, "MaskCreator Software")
+            MsgBox("No external display detected.", MsgBoxStyle.Critical, "MaskCreator Software")
         End If
     End Sub
 
@@ -240,7 +240,7 @@ Public Class MaskCreator
             ' next grid back to start_color.
             current_color = start_color - 1
             Reading_flag = False
-            Receive.Text = Receive.Text + Chr(13) + Chr(10)
+            Receive.Text = Receive.Text + vbCrLf
 
             current_grid_x = current_grid_x + 1
             TextBox.Text = "Move to the next grid."
@@ -344,14 +344,14 @@ Public Class MaskCreator
         'Provide magnification factor for the UV mask profile to ensure each point receives equal amount of UV light.
         magnification = 1.7 * un_masked_total / masked_total
 
-        Receive.Text = Receive.Text + Chr(13) + Chr(10)
-        Receive.Text = Receive.Text + "Calibration Info:" + Chr(13) + Chr(10)
-        Receive.Text = Receive.Text + "Max brightness = " + CStr(max_brightness) + Chr(13) + Chr(10)
-        Receive.Text = Receive.Text + "Min brightness = " + CStr(min_brightness) + Chr(13) + Chr(10)
-        Receive.Text = Receive.Text + "Ave brightness = " + CStr(ave_data) + Chr(13) + Chr(10)
+        Receive.Text = Receive.Text + vbCrLf
+        Receive.Text = Receive.Text + "Calibration Info:" + vbCrLf
+        Receive.Text = Receive.Text + "Max brightness = " + CStr(max_brightness) + vbCrLf
+        Receive.Text = Receive.Text + "Min brightness = " + CStr(min_brightness) + vbCrLf
+        Receive.Text = Receive.Text + "Ave brightness = " + CStr(ave_data) + vbCrLf
         ' Mid keeps the first four characters, so 2.1417 shows as "2.14", truncated rather than
         ' rounded.
-        Receive.Text = Receive.Text + "Curing time magnification = " + Mid(CStr(magnification), 1, 4) + Chr(13) + Chr(10)
+        Receive.Text = Receive.Text + "Curing time magnification = " + Mid(CStr(magnification), 1, 4) + vbCrLf
 
         SaveFilesToolStripMenuItem.Enabled = True
         TextBox.Text = "Mask Profile Created."
@@ -428,7 +428,7 @@ Public Class MaskCreator
         ' prefix. The trailing space separates the prefix from each file name.
         strDate = formatdate.ToString("ddMMMyyyy-HH.mm.ss ")
 
-        Receive.Text = Receive.Text + Chr(13) + Chr(10) + "File prefix: " + strDate
+        Receive.Text = Receive.Text + vbCrLf + "File prefix: " + strDate
 
         'Saving MaskProfile data
         If Dir(Application.StartupPath & "\ELROTIX MaskCreator Output Files", FileAttribute.Directory) = "" Then
@@ -443,24 +443,24 @@ Public Class MaskCreator
         ' order. Print adds no line end, so every value carries an explicit CR LF.
         FileOpen(1, Application.StartupPath & "\ELROTIX MaskCreator Output Files\" + strDate + "SensorData.dat", OpenMode.Output)
 
-        Print(1, "ELROTIX MaskCreator Sensor Data" + Chr(13) + Chr(10))
+        Print(1, "ELROTIX MaskCreator Sensor Data" + vbCrLf)
 
-        Print(1, strDate + Chr(13) + Chr(10))
-        Print(1, "Machine Settings:" + Chr(13) + Chr(10))
-        Print(1, LCD_X_SIZE.Text + Chr(13) + Chr(10))
-        Print(1, LCD_Y_SIZE.Text + Chr(13) + Chr(10))
-        Print(1, CStr(ScreenResX_value) + Chr(13) + Chr(10))
-        Print(1, CStr(ScreenResY_value) + Chr(13) + Chr(10))
-        Print(1, CStr(GridX_value) + Chr(13) + Chr(10))
-        Print(1, CStr(GridY_value) + Chr(13) + Chr(10))
-        Print(1, CStr(start_color) + Chr(13) + Chr(10))
+        Print(1, strDate + vbCrLf)
+        Print(1, "Machine Settings:" + vbCrLf)
+        Print(1, LCD_X_SIZE.Text + vbCrLf)
+        Print(1, LCD_Y_SIZE.Text + vbCrLf)
+        Print(1, CStr(ScreenResX_value) + vbCrLf)
+        Print(1, CStr(ScreenResY_value) + vbCrLf)
+        Print(1, CStr(GridX_value) + vbCrLf)
+        Print(1, CStr(GridY_value) + vbCrLf)
+        Print(1, CStr(start_color) + vbCrLf)
 
         For y = 1 To GridX_value * GridY_value
-            Print(1, "Data " + CStr(y) + Chr(13) + Chr(10))
+            Print(1, "Data " + CStr(y) + vbCrLf)
             ' Only colours start_color..255 are written, which is 256 - start_color values per
             ' grid (96 with the default 160).
             For x = start_color To 255
-                Print(1, CStr(data(x, y - 1)) + Chr(13) + Chr(10))
+                Print(1, CStr(data(x, y - 1)) + vbCrLf)
             Next
         Next
 
@@ -471,10 +471,10 @@ Public Class MaskCreator
             Kill(Application.StartupPath & "\ELROTIX MaskCreator Output Files\" + strDate + "Calibration Info.txt")
         End If
         FileOpen(2, Application.StartupPath & "\ELROTIX MaskCreator Output Files\" + strDate + "Calibration Info.txt", OpenMode.Output)
-        Print(2, "ELROTIX MaskCreator Calibration Info" + Chr(13) + Chr(10) + Chr(13) + Chr(10))
-        Print(2, "Max brightness = " + CStr(max_brightness) + Chr(13) + Chr(10))
-        Print(2, "Min brightness = " + CStr(min_brightness) + Chr(13) + Chr(10))
-        Print(2, "Ave brightness = " + CStr(ave_data) + Chr(13) + Chr(10))
+        Print(2, "ELROTIX MaskCreator Calibration Info" + vbCrLf + vbCrLf)
+        Print(2, "Max brightness = " + CStr(max_brightness) + vbCrLf)
+        Print(2, "Min brightness = " + CStr(min_brightness) + vbCrLf)
+        Print(2, "Ave brightness = " + CStr(ave_data) + vbCrLf)
         Print(2, "Curing time magnification = " + Mid(CStr(magnification), 1, 4))
 
         FileClose(2)
@@ -587,7 +587,7 @@ Public Class MaskCreator
         ' the path itself, past Mono's path mapping, so the backslashes become the platform's separator.
         Form2.PictureBox.Image.Save((Application.StartupPath & "\ELROTIX MaskCreator Output Files\" + strDate + "Mask Profile.png").Replace("\", Path.DirectorySeparatorChar))
 
-        MsgBox("Files Saved at Output Files folder.", 0, "MaskCreator Software | Save Files")
+        MsgBox("Files Saved at Output Files folder.", MsgBoxStyle.OKOnly, "MaskCreator Software | Save Files")
 
         saved_flag = True
     End Sub
@@ -655,9 +655,9 @@ Public Class MaskCreator
         If saved_flag = True Then
             strpath = Application.StartupPath & "\ELROTIX MaskCreator Output Files\" + strDate + "Mask Profile.png"
             Clipboard.SetText(strpath)
-            msgtemp = MsgBox("A web browser will open and direct you to PIXLR EDITOR." + Chr(13) + Chr(10) + "You can paste the Mask PNG file's location to open it.", 1, "MaskCreator Software | PIXLR EDITOR")
+            msgtemp = MsgBox("A web browser will open and direct you to PIXLR EDITOR." + vbCrLf + "You can paste the Mask PNG file's location to open it.", MsgBoxStyle.OKCancel, "MaskCreator Software | PIXLR EDITOR")
         Else
-            msgtemp = MsgBox("A web browser will open and direct you to PIXLR EDITOR.", 1, "MaskCreator Software | PIXLR EDITOR")
+            msgtemp = MsgBox("A web browser will open and direct you to PIXLR EDITOR.", MsgBoxStyle.OKCancel, "MaskCreator Software | PIXLR EDITOR")
         End If
 
         If msgtemp = vbOK Then
@@ -677,14 +677,14 @@ Public Class MaskCreator
         objMail = objOutlook.CreateItem(0)
         objMail.To = "support@vendor.example"
         objMail.subject = "ELROTIX MaskCreator Problem Report"
-        objMail.body = "Problem details:" + Chr(13) + Chr(10) + Chr(13) + Chr(10) + Chr(13) + Chr(10) + "____________" + Chr(13) + Chr(10) + "Instruction:" + Chr(13) + Chr(10) + "Please describe your application, the problem you have run into and how or when the problem will occur as detail as you can. Please provide the serial number of your MaskCreator hardware. If you are using the MaskCreator on a ELROTIX 3D printer, please provide the serial number as well. If you not using the MaskCreator on other 3D printers, please tell us the brand and model of the printer you are using. We will look into the problem and working on a fix. If a new version is available with the problem fixed, you will receive an email notification." + Chr(13) + Chr(10) + Chr(13) + Chr(10) + "Sincerely," + Chr(13) + Chr(10) + "ELROTIX Engineering Team."
+        objMail.body = "Problem details:" + vbCrLf + vbCrLf + vbCrLf + "____________" + vbCrLf + "Instruction:" + vbCrLf + "Please describe your application, the problem you have run into and how or when the problem will occur as detail as you can. Please provide the serial number of your MaskCreator hardware. If you are using the MaskCreator on a ELROTIX 3D printer, please provide the serial number as well. If you not using the MaskCreator on other 3D printers, please tell us the brand and model of the printer you are using. We will look into the problem and working on a fix. If a new version is available with the problem fixed, you will receive an email notification." + vbCrLf + vbCrLf + "Sincerely," + vbCrLf + "ELROTIX Engineering Team."
         If objMail.Display = False Then objMail.Display(True)
     End Sub
 
     Private Sub SoftwareToturialToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SoftwareToturialToolStripMenuItem.Click
         Dim msgtemp As Integer
 
-        msgtemp = MsgBox("A web browser will open and direct you to the Toturial website.", 1, "MaskCreator Software | Tutorial")
+        msgtemp = MsgBox("A web browser will open and direct you to the Toturial website.", MsgBoxStyle.OKCancel, "MaskCreator Software | Tutorial")
 
         If msgtemp = vbOK Then
             Dim loc As String
@@ -695,7 +695,7 @@ Public Class MaskCreator
     End Sub
 
     Private Sub AboutToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles AboutToolStripMenuItem.Click
-        MsgBox("ELROTIX MaskCreator" + Chr(13) + Chr(10) + "Build Version: 1.4.1" + Chr(13) + Chr(10) + "Release Data: 1-7-2018", 0, "MaskCreator Software | About")
+        MsgBox("ELROTIX MaskCreator" + vbCrLf + "Build Version: 1.4.1" + vbCrLf + "Release Data: 1-7-2018", MsgBoxStyle.OKOnly, "MaskCreator Software | About")
     End Sub
 
     Private Sub RebootMaskCreatorToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles RebootMaskCreatorToolStripMenuItem.Click

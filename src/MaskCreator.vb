@@ -179,7 +179,7 @@ Public Class MaskCreator
             Form2.Close()
             secondScreen = Screen.AllScreens(1)
             Form2.StartPosition = FormStartPosition.Manual
-            Form2.Location = secondScreen.Bounds.Location + New Point(0, 0)
+            Form2.Location = secondScreen.Bounds.Location
             Form2.Size = New Size(ScreenResX_value, ScreenResY_value)
             Form2.Show()
 
@@ -210,7 +210,6 @@ Public Class MaskCreator
     Private Sub drawing_box()
         Dim grid_size_x As Integer
         Dim grid_size_y As Integer
-        Dim current_location As Point
         Dim grey As Integer
         ' Cell sizes are rounded to whole pixels. 2560 / 12 = 213.3 gives 213, so 12 cells cover
         ' 2556. 1440 / 7 = 205.7 gives 206, so 7 cells reach 1442.
@@ -219,8 +218,7 @@ Public Class MaskCreator
         TextBox.Text = "Acquiring Data..."
         Form2.PictureBox.Width = grid_size_x
         Form2.PictureBox.Height = grid_size_y
-        current_location = New Point(grid_size_x * (current_grid_x - 1), grid_size_y * (current_grid_y - 1))
-        Form2.PictureBox.Location = current_location
+        Form2.PictureBox.Location = New Point(grid_size_x * (current_grid_x - 1), grid_size_y * (current_grid_y - 1))
         Form2.PictureBox.Visible = True
         ' After the reading of 255, current_color is 256 and 255 stays shown until "E".
         grey = Math.Min(current_color, 255)
@@ -421,12 +419,10 @@ Public Class MaskCreator
         Dim box_height As Integer
         Dim cali_data_temp(200, 200) As Integer
         Dim cali_data_temp_final(400, 400) As Integer
-        Dim formatdate As Date
 
-        formatdate = Date.Now()
         ' HH is the 24-hour clock, so saves twelve hours apart on the same day get their own
         ' prefix. The trailing space separates the prefix from each file name.
-        strDate = formatdate.ToString("ddMMMyyyy-HH.mm.ss ")
+        strDate = Date.Now().ToString("ddMMMyyyy-HH.mm.ss ")
 
         Receive.Text = Receive.Text + vbCrLf + "File prefix: " + strDate
 
@@ -661,10 +657,7 @@ Public Class MaskCreator
         End If
 
         If msgtemp = vbOK Then
-            Dim loc As String
-
-            loc = "https://pixlr.com/editor/"
-            System.Diagnostics.Process.Start(loc)
+            System.Diagnostics.Process.Start("https://pixlr.com/editor/")
         End If
 
     End Sub
@@ -687,10 +680,7 @@ Public Class MaskCreator
         msgtemp = MsgBox("A web browser will open and direct you to the Toturial website.", MsgBoxStyle.OKCancel, "MaskCreator Software | Tutorial")
 
         If msgtemp = vbOK Then
-            Dim loc As String
-
-            loc = "http://www.vendor.example/maskcreator-tutorial/"
-            System.Diagnostics.Process.Start(loc)
+            System.Diagnostics.Process.Start("http://www.vendor.example/maskcreator-tutorial/")
         End If
     End Sub
 

@@ -275,7 +275,6 @@ Public Class MaskCreator
     Private Sub Calibrate_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Calibrate.Click
         ' This holds one colour per grid, so GridX * GridY must stay at or below 1001.
         Dim cali_data_temp(1000) As Integer
-        Dim ave(100) As Integer
         Dim brightest_reading As Integer
         Dim current_x As Integer
         Dim current_y As Integer

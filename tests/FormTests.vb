@@ -21,16 +21,17 @@ Public MustInherit Class FormTests
         End Get
     End Property
 
-    ''' <summary>Runs action and, from a timer, hands the modal dialog it opens to answer.</summary>
+    ''' <summary>
+    ''' Runs action and, from a timer, hands the modal dialog it opens to answer, again on each tick
+    ''' until the dialog closes, since an answer can fail to take (once, a Load Files dialog stayed
+    ''' open with an empty file name).
+    ''' </summary>
     Protected Shared Sub AnswerDialog(ByVal action As Action, ByVal answer As Action(Of Form))
         Using timer As New Timer With {.Interval = 50}
             AddHandler timer.Tick,
                 Sub()
                     Dim dialog = Application.OpenForms.Cast(Of Form)().FirstOrDefault(Function(open) open.Modal)
-                    If dialog IsNot Nothing Then
-                        timer.Stop()
-                        answer(dialog)
-                    End If
+                    If dialog IsNot Nothing Then answer(dialog)
                 End Sub
             timer.Start()
             action()

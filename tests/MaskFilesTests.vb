@@ -24,8 +24,12 @@ Public Class MaskFilesTests
         Return file
     End Function
 
-    ''' <summary>Chooses file in the Load Files dialog as a user would.</summary>
+    ''' <summary>
+    ''' Chooses file in the Load Files dialog as a user would, from file's folder: Mono's dialog
+    ''' would otherwise open its last folder, or a Desktop, and stop on a message if that is gone.
+    ''' </summary>
     Private Sub LoadFile(ByVal file As String)
+        form.OpenFileDialog1.InitialDirectory = Path.GetDirectoryName(file)
         Dim dialogField = Function(name As String) GetType(FileDialog).GetField(name, BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(form.OpenFileDialog1)
         AnswerDialog(AddressOf form.LoadFilesToolStripMenuItem.PerformClick,
             Sub(dialog)
